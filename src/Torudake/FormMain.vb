@@ -1331,7 +1331,7 @@ Public Class FormMain
             kpFormTagNo = 1
         End If
         'keepHoldフォルダのキープHOLD用ファイル
-        keepHoldFolder = Path.GetDirectoryName(Application.ExecutablePath) + "\keepHold"
+        keepHoldFolder = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "keepHold")
         Dim strCheckFName As String = "keepHold*.png"
         ' Oldest creation time first, so windows reopen in the order their files were created or
         ' last touched by UpdateKeepHoldFile.
@@ -1467,7 +1467,7 @@ Public Class FormMain
         ' ShowKeepHoldPic checks before it reads the layout back. Full-width conversion turns "/"
         ' and ":" into characters a Windows file name may hold, and ShowKeepHoldPic narrows them
         ' again.
-        Dim keepHoldFolder As String = Path.GetDirectoryName(Application.ExecutablePath) + "\keepHold"
+        Dim keepHoldFolder As String = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "keepHold")
         ' 次に指定されているファイルを作成する
         'デフォルトのKeepフォーム名 + 日付
         Dim strOfficialFName As String = strkeepHoldFNameTop + StrConv(fmText.Substring(7, 21), VbStrConv.Wide)
@@ -1484,7 +1484,7 @@ Public Class FormMain
         strOfficialFName += wkFmLeft + wkFmTop + wkFmWidth + wkFmHeight + wkFmStyle + wkFmTopMost
         ' The older file for this timestamp was deleted at the start because the layout is part of
         ' the name, so each keep window leaves one file rather than one per layout.
-        PictBox.Image.Save(keepHoldFolder + "\" + strOfficialFName + ".png",
+        PictBox.Image.Save(Path.Combine(keepHoldFolder, strOfficialFName + ".png"),
                            System.Drawing.Imaging.ImageFormat.Png)
     End Sub
 
@@ -1540,8 +1540,8 @@ Public Class FormMain
             If stlWork < 300 Or stlWork > 800 Then Throw New Exception
             defKeepPicX = stlWork
             stlWork = Integer.Parse(strmrSetingFile.ReadLine())
-            ' Default keep height must be 200 to 400.
-            If stlWork < 200 Or stlWork > 400 Then Throw New Exception
+            ' Default keep height must be 200 to 600, the range the settings dialog accepts.
+            If stlWork < 200 Or stlWork > 600 Then Throw New Exception
             defKeepPicY = stlWork
             defKphPicShow = strmrSetingFile.ReadLine()
             defKeepPicFldr = strmrSetingFile.ReadLine()
