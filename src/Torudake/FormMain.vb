@@ -758,6 +758,9 @@ Public Class FormMain
     End Sub
 
     Private Sub FormMain_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' Mono raises Load a second time when ShowInTaskbar below recreates the handle; the combo
+        ' is filled only by the first one.
+        If Cmb_AftCapSlct.Items.Count > 0 Then Exit Sub
         Text = myFileName
         ' Height 125 shows only the button strip and the combo row. The timer panel (y 173) and
         ' the done label (y 225) sit below it until they are moved to y 53.

@@ -1,0 +1,108 @@
+Imports System.Diagnostics
+
+''' <summary>
+''' Jobs 2 to 6: each capture started from the main window's button, with the after-capture combo
+''' on ウインドウでキープする. The captured image is read back from keepHold after 継続キープ.
+''' </summary>
+Public Class CaptureTests
+    ''' <summary>Keep in a window, zoom window off.</summary>
+    Private Shared Function KeepSettings(Optional timer As String = "5") As String()
+        Return {timer, "False", "False", "False", "1", "600", "400", "1", "/tmp", "0", "False", "False"}
+    End Function
+
+    ''' <summary>継続キープ on each keep window, then the sizes of the held images.</summary>
+    Private Shared Function HeldSizes(run As ProgramRun) As Size()
+        For Each keep As String In ProgramRun.Windows("^Keep")
+            Dim r As Rectangle = ProgramRun.Bounds(keep)
+            ProgramRun.MenuItem(r.X + 20, r.Y + 20, 129)
+        Next
+        Assert.True(ProgramRun.WaitFor(Function() ProgramRun.Windows("^#Keep").Length = run.KeepHoldFiles.Length))
+        Return run.KeepHoldSizes()
+    End Function
+
+    Private Shared Function ScreenSize() As Size
+        Dim wh As String() = ProgramRun.Xdo("getdisplaygeometry").Split(" "c)
+        Return New Size(Integer.Parse(wh(0)), Integer.Parse(wh(1)))
+    End Function
+
+    <Fact>
+    Public Sub DesktopCaptureTakesTheWholeScreen()
+        Using run As New ProgramRun(KeepSettings())
+            run.MainWindow()
+            ProgramRun.ClickControl("^デスク")
+            ProgramRun.WaitWindow("^Keep001")
+            Assert.Equal({ScreenSize()}, HeldSizes(run))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FreeCaptureTakesTheDraggedAreaAndTheRepeatKeyTakesItAgain()
+        Using run As New ProgramRun(KeepSettings())
+            run.MainWindow()
+            ProgramRun.ClickControl("^フリー")
+            ProgramRun.WaitWindow("^FormCpFree$")
+            ProgramRun.Drag(600, 300, 799, 449)
+            ProgramRun.WaitWindow("^Keep001")
+            ProgramRun.ClickControl("^フリー")
+            ProgramRun.WaitWindow("^FormCpFree$")
+            ProgramRun.Key("F1")
+            ProgramRun.WaitWindow("^Keep002")
+            Assert.Equal({New Size(200, 150), New Size(200, 150)}, HeldSizes(run))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FreeCaptureIsCancelledByEscape()
+        Using run As New ProgramRun(KeepSettings())
+            run.MainWindow()
+            ProgramRun.ClickControl("^フリー")
+            ProgramRun.WaitWindow("^FormCpFree$")
+            ProgramRun.Key("Escape")
+            Assert.True(ProgramRun.WaitFor(Function() ProgramRun.Windows("^FormCpFree$").Length = 0))
+            Assert.Empty(ProgramRun.Windows("^Keep"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WindowCaptureTakesTheClickedWindowOnly()
+        ' The second clock is shown later, so it is on top: first in the overlay's list.
+        Dim lower As Process = Process.Start("xclock", "-geometry 150x150+700+200")
+        Dim upper As Process = Process.Start("xclock", "-geometry 200x120+780+260")
+        Try
+            Using run As New ProgramRun(KeepSettings())
+                ProgramRun.WaitWindow("^xclock$")
+                run.MainWindow()
+                ProgramRun.ClickControl("^ウイン")
+                ProgramRun.WaitWindow("^FormCpWindow$")
+                ' Where no window is, a click captures nothing and the overlay stays.
+                ProgramRun.Click(1200, 700)
+                Assert.NotEmpty(ProgramRun.Windows("^FormCpWindow$"))
+                Assert.Empty(ProgramRun.Windows("^Keep"))
+                ' Inside the lower clock, outside the upper one.
+                ProgramRun.Click(720, 220)
+                ProgramRun.WaitWindow("^Keep001")
+                Assert.Empty(ProgramRun.Windows("^FormCpWindow$"))
+                Assert.Equal({New Size(150, 150)}, HeldSizes(run))
+            End Using
+        Finally
+            lower.Kill()
+            upper.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TimerCaptureWaitsAndCanBeCancelled()
+        Using run As New ProgramRun(KeepSettings(timer:="3"))
+            run.MainWindow()
+            ProgramRun.ClickControl("^タイマー使用$")
+            ProgramRun.ClickControl("^デスク")
+            ProgramRun.ClickControl("^キャンセル$")
+            Threading.Thread.Sleep(4000)
+            Assert.Empty(ProgramRun.Windows("^Keep"))
+            ProgramRun.ClickControl("^デスク")
+            Threading.Thread.Sleep(1500)
+            Assert.Empty(ProgramRun.Windows("^Keep"))
+            ProgramRun.WaitWindow("^Keep001")
+        End Using
+    End Sub
+End Class
