@@ -344,7 +344,7 @@ Public Class FormKeepPic
     End Sub
 
     '--------------------------------------------------------------------------------
-    Private Sub FormKeepPic_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.Closing
+    Private Sub FormKeepPic_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         '[×ボタンで閉じようとした場合]
         If e.CloseReason = CloseReason.UserClosing Then
             ' Only a user-initiated close asks. Yes deletes the stored file. Cancel keeps the

@@ -18,7 +18,7 @@ Public NotInheritable Class ProgramRun
         Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "0", "False", "False"}
 
     Public ReadOnly Folder As String
-    Public ReadOnly Program As Process
+    Public Program As Process
 
     ''' <summary>
     ''' Copies the program, writes the settings file when settings are given, and with keepHoldFile
@@ -38,6 +38,14 @@ Public NotInheritable Class ProgramRun
                                       "001000012003000200N0.png"), Imaging.ImageFormat.Png)
             End Using
         End If
+        Me.exeName = exeName
+        Start()
+    End Sub
+
+    Private ReadOnly exeName As String
+
+    ''' <summary>Starts the program in its folder, again after Quit.</summary>
+    Public Sub Start()
         Program = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, exeName) & """") With {
             .WorkingDirectory = Folder, .UseShellExecute = False})
     End Sub
