@@ -280,6 +280,9 @@ Public Class FormMain
             .Top = dispTop
             .Width = dispWidth
             .Height = dispHeigh
+            ' Painted now, so the copy below sees the snapshot (with the cursor drawn in) and
+            ' not what lay under the overlay.
+            .Refresh()
         End With
         'キャプチャールーティン-------------------------------------------
         Dim capBmp As Bitmap

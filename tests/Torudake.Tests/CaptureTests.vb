@@ -91,7 +91,7 @@ Public Class CaptureTests
     End Sub
 
     <Fact>
-    Public Sub TimerCaptureWaitsAndCanBeCancelled()
+    Public Sub TimerCaptureWaitsCanBeCancelledAndDrawsTheCursor()
         Using run As New ProgramRun(KeepSettings(timer:="3"))
             run.MainWindow()
             ProgramRun.ClickControl("^タイマー使用$")
@@ -99,10 +99,17 @@ Public Class CaptureTests
             ProgramRun.ClickControl("^キャンセル$")
             Threading.Thread.Sleep(4000)
             Assert.Empty(ProgramRun.Windows("^Keep"))
+            ' カーソル表示: the pointer, left on the empty screen, is drawn into the capture.
+            ProgramRun.ClickControl("^カーソル表示")
             ProgramRun.ClickControl("^デスク")
+            ProgramRun.Xdo("mousemove", "900", "650")
             Threading.Thread.Sleep(1500)
             Assert.Empty(ProgramRun.Windows("^Keep"))
             ProgramRun.WaitWindow("^Keep001")
+            HeldSizes(run)
+            Using img As New Bitmap(run.KeepHoldFiles(0))
+                Assert.Contains(Enumerable.Range(0, 256), Function(i) img.GetPixel(900 + i Mod 16, 650 + i \ 16).GetBrightness() > 0.5)
+            End Using
         End Using
     End Sub
 End Class
