@@ -9,7 +9,6 @@
 #include <X11/Xatom.h>
 #include <X11/Xutil.h>
 #include <stdint.h>
-#include <stdlib.h>
 #include <string.h>
 
 typedef intptr_t HWND;

@@ -26,7 +26,7 @@ Public Class WindowListTests
         Return f.Handle
     End Function
 
-    Private Sub Call_(name As String, ParamArray args As Object())
+    Private Sub CallPrivate(name As String, ParamArray args As Object())
         GetType(FormMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).Invoke(main, args)
     End Sub
 
@@ -37,20 +37,20 @@ Public Class WindowListTests
 
     <Fact>
     Public Sub GetRectAryStoresBoundsRelativeToTheSnapshotClippedToIt()
-        Call_("GetRectAry", ShowWindow(New Rectangle(100, 120, 300, 200)))
+        CallPrivate("GetRectAry", ShowWindow(New Rectangle(100, 120, 300, 200)))
         Assert.Equal(Rectangle.FromLTRB(100, 120, 400, 320), Stored())
         ' The snapshot starts at (150,200): the window is shifted and cut at the left and top.
         main.dispLeft = 150 : main.dispTop = 200
-        Call_("GetRectAry", shown(0).Handle)
+        CallPrivate("GetRectAry", shown(0).Handle)
         Assert.Equal(2, main.aryWinCount)
         Assert.Equal(Rectangle.FromLTRB(0, 0, 250, 120), Stored())
         ' Past the snapshot's right and bottom edges it is cut there.
         main.dispLeft = 0 : main.dispTop = 0 : main.dispWidth = 250 : main.dispHeigh = 200
-        Call_("GetRectAry", shown(0).Handle)
+        CallPrivate("GetRectAry", shown(0).Handle)
         Assert.Equal(Rectangle.FromLTRB(100, 120, 250, 200), Stored())
         ' Wholly outside the snapshot, nothing is left of it and it is not stored.
         main.dispWidth = 90
-        Call_("GetRectAry", shown(0).Handle)
+        CallPrivate("GetRectAry", shown(0).Handle)
         Assert.Equal(3, main.aryWinCount)
     End Sub
 
@@ -65,12 +65,12 @@ Public Class WindowListTests
         shown.Last().Hide()
         Application.DoEvents()
         For Each hWnd As IntPtr In skipped
-            Call_("EnumerateWindow", hWnd, IntPtr.Zero)
+            CallPrivate("EnumerateWindow", hWnd, IntPtr.Zero)
         Next
         Assert.Equal(0, main.aryWinCount)
         ' Progman with another caption, and any other window, are listed.
-        Call_("EnumerateWindow", ShowWindow(New Rectangle(10, 10, 50, 50), caption:="Desktop", className:="Progman"), IntPtr.Zero)
-        Call_("EnumerateWindow", kept, IntPtr.Zero)
+        CallPrivate("EnumerateWindow", ShowWindow(New Rectangle(10, 10, 50, 50), caption:="Desktop", className:="Progman"), IntPtr.Zero)
+        CallPrivate("EnumerateWindow", kept, IntPtr.Zero)
         Assert.Equal(2, main.aryWinCount)
     End Sub
 
