@@ -5,11 +5,6 @@ Imports System.Diagnostics
 ''' on ウインドウでキープする. The captured image is read back from keepHold after 継続キープ.
 ''' </summary>
 Public Class CaptureTests
-    ''' <summary>Keep in a window, zoom window off.</summary>
-    Private Shared Function KeepSettings(Optional timer As String = "5") As String()
-        Return {timer, "False", "False", "False", "1", "600", "400", "1", "/tmp", "0", "False", "False"}
-    End Function
-
     ''' <summary>継続キープ on each keep window, then the sizes of the held images.</summary>
     Private Shared Function HeldSizes(run As ProgramRun) As Size()
         For Each keep As String In ProgramRun.Windows("^Keep")
@@ -27,7 +22,7 @@ Public Class CaptureTests
 
     <Fact>
     Public Sub DesktopCaptureTakesTheWholeScreen()
-        Using run As New ProgramRun(KeepSettings())
+        Using run As New ProgramRun(ProgramRun.KeepSettings())
             run.MainWindow()
             ProgramRun.ClickControl("^デスク")
             ProgramRun.WaitWindow("^Keep001")
@@ -37,7 +32,7 @@ Public Class CaptureTests
 
     <Fact>
     Public Sub FreeCaptureTakesTheDraggedAreaAndTheRepeatKeyTakesItAgain()
-        Using run As New ProgramRun(KeepSettings())
+        Using run As New ProgramRun(ProgramRun.KeepSettings())
             run.MainWindow()
             ProgramRun.ClickControl("^フリー")
             ProgramRun.WaitWindow("^FormCpFree$")
@@ -53,7 +48,7 @@ Public Class CaptureTests
 
     <Fact>
     Public Sub FreeCaptureIsCancelledByEscape()
-        Using run As New ProgramRun(KeepSettings())
+        Using run As New ProgramRun(ProgramRun.KeepSettings())
             run.MainWindow()
             ProgramRun.ClickControl("^フリー")
             ProgramRun.WaitWindow("^FormCpFree$")
@@ -69,7 +64,7 @@ Public Class CaptureTests
         Dim lower As Process = Process.Start("xclock", "-geometry 150x150+700+200")
         Dim upper As Process = Process.Start("xclock", "-geometry 200x120+780+260")
         Try
-            Using run As New ProgramRun(KeepSettings())
+            Using run As New ProgramRun(ProgramRun.KeepSettings())
                 ProgramRun.WaitWindow("^xclock$")
                 run.MainWindow()
                 ProgramRun.ClickControl("^ウイン")
@@ -92,7 +87,7 @@ Public Class CaptureTests
 
     <Fact>
     Public Sub TimerCaptureWaitsCanBeCancelledAndDrawsTheCursor()
-        Using run As New ProgramRun(KeepSettings(timer:="3"))
+        Using run As New ProgramRun(ProgramRun.KeepSettings(timer:="3"))
             run.MainWindow()
             ProgramRun.ClickControl("^タイマー使用$")
             ProgramRun.ClickControl("^デスク")

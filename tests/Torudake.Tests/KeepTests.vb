@@ -1,7 +1,5 @@
 ''' <summary>Jobs 7 and 8: the keep window's menu, its mouse handling and continue-keep.</summary>
 Public Class KeepTests
-    Private Shared ReadOnly KeepSettings As String() = {"5", "False", "False", "False", "1", "600", "400", "1", "/tmp", "0", "False", "False"}
-
     ''' <summary>A free capture of 200x150 kept in a window; the keep window's id.</summary>
     Private Shared Function FreeCapture(number As String) As String
         ProgramRun.ClickControl("^フリー")
@@ -12,7 +10,7 @@ Public Class KeepTests
 
     <Fact>
     Public Sub HeldKeepWindowComesBackAfterRestart()
-        Using run As New ProgramRun(KeepSettings)
+        Using run As New ProgramRun(ProgramRun.KeepSettings())
             run.MainWindow()
             Dim keep As String = FreeCapture("001")
             Dim r As Rectangle = ProgramRun.Bounds(keep)
@@ -49,7 +47,7 @@ Public Class KeepTests
 
     <Fact>
     Public Sub DoubleClickFitsTheWindowAndCloseAllClosesEveryKeepWindow()
-        Using run As New ProgramRun(KeepSettings)
+        Using run As New ProgramRun(ProgramRun.KeepSettings())
             run.MainWindow()
             FreeCapture("001")
             Dim keep As String = FreeCapture("002")

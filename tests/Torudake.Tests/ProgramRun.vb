@@ -17,6 +17,11 @@ Public NotInheritable Class ProgramRun
     Public Shared ReadOnly DefaultSettings As String() = {"5", "True", "False", "False", "0", "600", "400", "1",
         Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "0", "False", "False"}
 
+    ''' <summary>Settings for keeping captures in a window, with the zoom window off.</summary>
+    Public Shared Function KeepSettings(Optional timer As String = "5") As String()
+        Return {timer, "False", "False", "False", "1", "600", "400", "1", "/tmp", "0", "False", "False"}
+    End Function
+
     Public ReadOnly Folder As String
     Public Program As Process
 
