@@ -81,7 +81,7 @@ Public Class FormKeepPic
 
     '--------------------------------------------------------------------------------
     Private Sub RightMenu11_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RightMenu11.Click
-        Clipboard.SetImage(Me.PictureBox1.Image)
+        Clipboard.SetImage(New Bitmap(Me.PictureBox1.Image))   ' A copy: Mono keeps the object it is handed, and closing the window disposes the image.
     End Sub
 
     '--------------------------------------------------------------------------------
@@ -326,9 +326,8 @@ Public Class FormKeepPic
         End If
 
         If Microsoft.VisualBasic.Left(Me.Text, 1) = "#" Then
-            ' For kept windows, ImageLocation must be set and its file name must be at least 29
-            ' characters long, or Substring throws.
-            Dim keepHoldName As String = IO.Path.GetFileName(PictureBox1.ImageLocation).Substring(0, 29)   '29=KeepHoldの連番+.ini
+            ' The key SaveKeepHoldFile builds from the title, for restored and newly held windows alike.
+            Dim keepHoldName As String = FormMain.strkeepHoldFNameTop + StrConv(Text.Replace("#", "").Substring(7, 21), VbStrConv.Wide)   '29=KeepHoldの連番
             FormMain.UpdateKeepHoldFile(keepHoldName)
         End If
     End Sub

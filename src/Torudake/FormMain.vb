@@ -636,8 +636,8 @@ Public Class FormMain
         ' キャプチャー画像処理　まとめ
         ' キャプチャー画像の最終処理を分岐させる
         If Cmb_AftCapSlct.SelectedItem = strCbShowCopy Then
-            ' The bitmap is disposed just below, right after it is handed to the clipboard.
-            Clipboard.SetImage(CapImg)
+            ' The clipboard gets a copy: Mono keeps the object it is handed, and CapImg is disposed.
+            Clipboard.SetImage(New Bitmap(CapImg))
             CapImg.Dispose()
         Else
             ' The bitmap goes to a keep window and stays in use there, so it is not disposed here.

@@ -47,6 +47,28 @@ Public Class CaptureTests
     End Sub
 
     <Fact>
+    Public Sub CopyCaptureSurvivesTheRepeatKeyAndCapturesAgain()
+        Using run As New ProgramRun(ProgramRun.DefaultSettings)
+            Dim main As String = run.MainWindow()
+            Dim top As Integer = ProgramRun.Bounds(main).Y
+            Dim doneShown As Func(Of Boolean) = Function() ProgramRun.Bounds(ProgramRun.WaitWindow("キャプチャしました")).Y < top + 100
+            ' The pointer leaves the window at once, since entering it takes the done label back.
+            Dim button As Rectangle = ProgramRun.Bounds(ProgramRun.WaitWindow("^デスク"))
+            Dim captureAndLeave As Action = Sub() ProgramRun.Xdo("mousemove", (button.X + 10).ToString(), (button.Y + 10).ToString(),
+                                                                 "sleep", "0.2", "click", "1", "mousemove", "900", "650")
+            captureAndLeave()
+            Assert.True(ProgramRun.WaitFor(doneShown))
+            ' F1 reads the clipboard in FormMain_KeyDown; the window has the focus, as after a click.
+            ProgramRun.Xdo("windowfocus", main, "key", "F1", "sleep", "1")
+            Assert.False(run.Program.HasExited)
+            Assert.True(ProgramRun.WaitFor(Function() Not doneShown()))
+            captureAndLeave()
+            Assert.True(ProgramRun.WaitFor(doneShown))
+            Assert.Empty(ProgramRun.Windows("^Keep"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FreeCaptureIsCancelledByEscape()
         Using run As New ProgramRun(ProgramRun.KeepSettings())
             run.MainWindow()

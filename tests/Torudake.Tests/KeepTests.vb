@@ -16,6 +16,10 @@ Public Class KeepTests
             Dim r As Rectangle = ProgramRun.Bounds(keep)
             ProgramRun.MenuItem(r.X + 20, r.Y + 20, 129)     ' 継続キープする
             ProgramRun.WaitWindow("^#Keep001")
+            ' Activated again after another window, it moves its file to the end of the reopening order.
+            ProgramRun.ActivateWindow(ProgramRun.WaitWindow("^Torudake$"))
+            ProgramRun.ActivateWindow(keep)
+            Assert.False(run.Program.HasExited)
             ProgramRun.MenuItem(r.X + 20, r.Y + 20, 100)     ' 常時前面表示にする
             ProgramRun.Drag(r.X + 100, r.Y + 100, r.X + 150, r.Y + 130)
             Dim held As Rectangle = ProgramRun.Bounds(keep)
@@ -42,6 +46,20 @@ Public Class KeepTests
             ProgramRun.ClickControl("^Yes$")
             Assert.True(ProgramRun.WaitFor(Function() ProgramRun.Windows("Keep").Length = 0))
             Assert.Empty(run.KeepHoldFiles)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CopiedImageOutlivesItsClosedWindow()
+        Using run As New ProgramRun(ProgramRun.KeepSettings())
+            run.MainWindow()
+            Dim r As Rectangle = ProgramRun.Bounds(FreeCapture("001"))
+            ProgramRun.MenuItem(r.X + 20, r.Y + 20, 12)      ' 画像をコピー
+            ProgramRun.MenuItem(r.X + 20, r.Y + 20, 209)     ' 全て閉じる
+            Assert.True(ProgramRun.WaitFor(Function() ProgramRun.Windows("Keep").Length = 0))
+            ' Another X client reads the clipboard, which the program serves from the copied bitmap.
+            Assert.NotEmpty(ProgramRun.Run("timeout", "5 xclip -selection clipboard -t BITMAP -o"))
+            Assert.False(run.Program.HasExited)
         End Using
     End Sub
 

@@ -196,6 +196,25 @@ Public NotInheritable Class ProgramRun
     End Sub
 #End Region
 
+#Region "Activating a window as a window manager does (_NET_ACTIVE_WINDOW on the root window)"
+    <DllImport("libX11.so.6")>
+    Private Shared Function XDefaultRootWindow(display As IntPtr) As IntPtr
+    End Function
+    <DllImport("libX11.so.6")>
+    Private Shared Function XChangeProperty(display As IntPtr, window As IntPtr, [property] As IntPtr, type As IntPtr, format As Integer,
+                                            mode As Integer, ByRef data As IntPtr, count As Integer) As Integer
+    End Function
+
+    ''' <summary>Sets the root window's _NET_ACTIVE_WINDOW (type WINDOW, 33) to the window; Mono raises Activated.</summary>
+    Public Shared Sub ActivateWindow(id As String)
+        Dim display As IntPtr = XOpenDisplay(IntPtr.Zero)
+        XChangeProperty(display, XDefaultRootWindow(display), XInternAtom(display, "_NET_ACTIVE_WINDOW", False), New IntPtr(33), 32, 0,
+                        New IntPtr(Long.Parse(id)), 1)
+        XCloseDisplay(display)
+        Thread.Sleep(1000)
+    End Sub
+#End Region
+
     ''' <summary>Closes the main window and waits for the program to end.</summary>
     Public Sub Quit()
         CloseWindow(WaitWindow("^Torudake$"))
