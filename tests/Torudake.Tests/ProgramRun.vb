@@ -67,10 +67,14 @@ Public NotInheritable Class ProgramRun
         End Get
     End Property
 
-    ''' <summary>Waits for the main window, then for the program to settle after Shown.</summary>
+    ''' <summary>
+    ''' Waits for the main window and makes it the active one, as a window manager does, which also
+    ''' lets the program settle after Shown. With no active window Form.ActiveForm is Nothing, and
+    ''' FormCpFree_Shown sends Esc through Mono's SendKeys, which at times crashes.
+    ''' </summary>
     Public Function MainWindow() As String
         Dim id As String = WaitWindow("^Torudake$")
-        Thread.Sleep(1000)
+        ActivateWindow(id)
         Return id
     End Function
 
