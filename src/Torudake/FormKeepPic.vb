@@ -81,7 +81,8 @@ Public Class FormKeepPic
 
     '--------------------------------------------------------------------------------
     Private Sub RightMenu11_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RightMenu11.Click
-        Clipboard.SetImage(New Bitmap(Me.PictureBox1.Image))   ' A copy: Mono keeps the object it is handed, and closing the window disposes the image.
+        ' The clipboard gets a copy: Mono keeps the object it is handed, and closing the window disposes the image.
+        Clipboard.SetImage(New Bitmap(Me.PictureBox1.Image))
     End Sub
 
     '--------------------------------------------------------------------------------
