@@ -35,7 +35,9 @@ Public Class FormCpFree
                              New Point(0, 0), bmp.Size, CopyPixelOperation.SourceCopy)
             g.Dispose()
             'Imageプロパティにセット
+            Dim oldBmp As Image = FormFreeZoom.PictureBox1.Image
             FormFreeZoom.PictureBox1.Image = bmp
+            If oldBmp IsNot Nothing Then oldBmp.Dispose()
             FormFreeZoom.Refresh()
         End If
     End Sub
@@ -166,7 +168,7 @@ Public Class FormCpFree
                     Exit Sub
                 ElseIf FormMain.flgDoMouseDown Then
                     FormMain.flgFullLineOn = Not FormMain.flgFullLineOn
-                    Dim eLocation As Point = System.Windows.Forms.Cursor.Position
+                    Dim eLocation As Point = Me.PointToClient(System.Windows.Forms.Cursor.Position)
                     Call DrawFreeLine(eLocation)
                 End If
             End If

@@ -89,7 +89,6 @@ Public Class FormKeepPic
     Private Sub RightMenu21_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RightMenu21.Click
         Using sfd = New SaveFileDialog()
 
-            Clipboard.Clear()
             sfd.Filter = "GIF形式|*.gif|JPEG形式|*.jpeg|PNG形式|*.png|BMP形式|*.bmp"
             If IO.Directory.Exists(FormMain.defKeepPicFldr) Then
                 sfd.InitialDirectory = FormMain.defKeepPicFldr
@@ -100,12 +99,14 @@ Public Class FormKeepPic
 
             If sfd.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' The extension is compared without regard to case. A name ending in none of the
-                ' four extensions writes no file, yet its folder is still remembered below.
+                ' listed extensions writes no file and says so; its folder is still remembered below.
                 Select Case IO.Path.GetExtension(sfd.FileName).ToUpper()
                     Case ".GIF" : Me.PictureBox1.Image.Save(sfd.FileName, System.Drawing.Imaging.ImageFormat.Gif)
-                    Case ".JPEG" : Me.PictureBox1.Image.Save(sfd.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    Case ".JPEG", ".JPG" : Me.PictureBox1.Image.Save(sfd.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
                     Case ".PNG" : Me.PictureBox1.Image.Save(sfd.FileName, System.Drawing.Imaging.ImageFormat.Png)
                     Case ".BMP" : Me.PictureBox1.Image.Save(sfd.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
+                    Case Else : MessageBox.Show("拡張子が .gif .jpeg .jpg .png .bmp 以外なので、" & vbLf & "画像は保存されていません。",
+                                                "Torudake", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End Select
                 ' This folder becomes the initial directory the next time the dialog opens.
                 FormMain.defKeepPicFldr = IO.Path.GetDirectoryName(sfd.FileName)

@@ -358,6 +358,7 @@ Public Class FormMain
         '次の一文は「レジストリOSビルドNO20000以上はWin11」の前提ルーチン
         Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion", False)
         Dim rbt As String = key.GetValue("CurrentBuild").ToString()
+        key.Close()
         ' Build numbers above 20000 select the Windows 11 trim amounts in GetRectAry.
         If Int32.Parse(rbt) > 20000 Then
             flgWinVer11 = True
@@ -1638,32 +1639,46 @@ Public Class FormMain
     'マウスエンターCB
     Private Sub ComboBox_MouseEnter(sender As Object, e As EventArgs) Handles Cmb_AftCapSlct.MouseEnter
         Dim cbBase As ComboBox = CType(sender, ComboBox)
-        cbBase.Font = New Font(cbBase.Font, FontStyle.Bold)
+        Dim oldFont As Font = cbBase.Font
+        cbBase.Font = New Font(oldFont, FontStyle.Bold)
+        If cbBase.Font IsNot oldFont Then oldFont.Dispose()
     End Sub
 
     Private Sub ComboBox_MouseLeave(sender As Object, e As EventArgs) Handles Cmb_AftCapSlct.MouseLeave
         Dim cbBase As ComboBox = CType(sender, ComboBox)
-        cbBase.Font = New Font(cbBase.Font, FontStyle.Regular)
+        Dim oldFont As Font = cbBase.Font
+        cbBase.Font = New Font(oldFont, FontStyle.Regular)
+        If cbBase.Font IsNot oldFont Then oldFont.Dispose()
     End Sub
 
     Private Sub CheckBox3_MouseEnter(sender As Object, e As EventArgs) Handles Ckb_Timer.MouseEnter
-        Ckb_Timer.Font = New Font(Ckb_Timer.Font, FontStyle.Bold)
+        Dim oldFont As Font = Ckb_Timer.Font
+        Ckb_Timer.Font = New Font(oldFont, FontStyle.Bold)
+        If Ckb_Timer.Font IsNot oldFont Then oldFont.Dispose()
     End Sub
 
     Private Sub CheckBox3_MouseLeave(sender As Object, e As EventArgs) Handles Ckb_Timer.MouseLeave
-        Ckb_Timer.Font = New Font(Ckb_Timer.Font, FontStyle.Regular)
+        Dim oldFont As Font = Ckb_Timer.Font
+        Ckb_Timer.Font = New Font(oldFont, FontStyle.Regular)
+        If Ckb_Timer.Font IsNot oldFont Then oldFont.Dispose()
     End Sub
 
     Private Sub CheckBox1_MouseEnter(sender As Object, e As EventArgs) Handles Ckb_Cursor.MouseEnter,
                                                                                Lbl_KakkoCsr.MouseEnter
-        Ckb_Cursor.Font = New Font(Ckb_Cursor.Font, FontStyle.Bold)
-        Lbl_KakkoCsr.Font = New Font(Lbl_KakkoCsr.Font, FontStyle.Bold)
+        Dim oldFonts As Font() = {Ckb_Cursor.Font, Lbl_KakkoCsr.Font}
+        Ckb_Cursor.Font = New Font(oldFonts(0), FontStyle.Bold)
+        Lbl_KakkoCsr.Font = New Font(oldFonts(1), FontStyle.Bold)
+        If Ckb_Cursor.Font IsNot oldFonts(0) Then oldFonts(0).Dispose()
+        If Lbl_KakkoCsr.Font IsNot oldFonts(1) Then oldFonts(1).Dispose()
     End Sub
 
     Private Sub CheckBox1_MouseLeave(sender As Object, e As EventArgs) Handles Ckb_Cursor.MouseLeave,
                                                                                Lbl_KakkoCsr.MouseLeave
-        Ckb_Cursor.Font = New Font(Ckb_Cursor.Font, FontStyle.Regular)
-        Lbl_KakkoCsr.Font = New Font(Lbl_KakkoCsr.Font, FontStyle.Regular)
+        Dim oldFonts As Font() = {Ckb_Cursor.Font, Lbl_KakkoCsr.Font}
+        Ckb_Cursor.Font = New Font(oldFonts(0), FontStyle.Regular)
+        Lbl_KakkoCsr.Font = New Font(oldFonts(1), FontStyle.Regular)
+        If Ckb_Cursor.Font IsNot oldFonts(0) Then oldFonts(0).Dispose()
+        If Lbl_KakkoCsr.Font IsNot oldFonts(1) Then oldFonts(1).Dispose()
     End Sub
 
 

@@ -398,12 +398,16 @@ Public Class FormOption
     Private Sub Cmb_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) _
         Handles Cmb_RerunCapKey.MouseEnter, Cmb_AftCapSlct.MouseEnter
         Dim Selected As ComboBox = CType(sender, ComboBox)
-        Selected.Font = New Font(Selected.Font, FontStyle.Bold)
+        Dim oldFont As Font = Selected.Font
+        Selected.Font = New Font(oldFont, FontStyle.Bold)
+        If Selected.Font IsNot oldFont And oldFont IsNot Selected.Parent.Font Then oldFont.Dispose()
     End Sub
     Private Sub Cmb_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) _
         Handles Cmb_RerunCapKey.MouseLeave, Cmb_AftCapSlct.MouseLeave
         Dim Selected As ComboBox = CType(sender, ComboBox)
-        Selected.Font = New Font(Selected.Font, FontStyle.Regular)
+        Dim oldFont As Font = Selected.Font
+        Selected.Font = New Font(oldFont, FontStyle.Regular)
+        If Selected.Font IsNot oldFont And oldFont IsNot Selected.Parent.Font Then oldFont.Dispose()
     End Sub
     Private Sub Cmb_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) _
         Handles Cmb_RerunCapKey.SelectedIndexChanged, Cmb_AftCapSlct.SelectedIndexChanged
@@ -414,12 +418,16 @@ Public Class FormOption
     Private Sub RdoBtn_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) _
         Handles RdoBtn1.MouseEnter, RdoBtn2.MouseEnter, RdoBtn3.MouseEnter, RdoBtn4.MouseEnter
         Dim Selected As RadioButton = CType(sender, RadioButton)
-        Selected.Font = New Font(Selected.Font, FontStyle.Bold)
+        Dim oldFont As Font = Selected.Font
+        Selected.Font = New Font(oldFont, FontStyle.Bold)
+        If Selected.Font IsNot oldFont And oldFont IsNot Selected.Parent.Font Then oldFont.Dispose()
     End Sub
     Private Sub RdoBtn_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) _
         Handles RdoBtn1.MouseLeave, RdoBtn2.MouseLeave, RdoBtn3.MouseLeave, RdoBtn4.MouseLeave
         Dim Selected As RadioButton = CType(sender, RadioButton)
-        Selected.Font = New Font(Selected.Font, FontStyle.Regular)
+        Dim oldFont As Font = Selected.Font
+        Selected.Font = New Font(oldFont, FontStyle.Regular)
+        If Selected.Font IsNot oldFont And oldFont IsNot Selected.Parent.Font Then oldFont.Dispose()
     End Sub
     '' ''----------------------------------------------------------------------------------------
 

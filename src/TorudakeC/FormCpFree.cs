@@ -454,7 +454,9 @@ namespace TorudakeC
 					);
 					g.Dispose();
 
+					Image oldBmp = picZoom.BackgroundImage;
 					picZoom.BackgroundImage = bmp;
+					oldBmp?.Dispose();
 					picZoom.Refresh();
 				}
 			}
@@ -936,7 +938,7 @@ namespace TorudakeC
 						// A second press switches back between the full-screen guide lines and the
 						// rectangle.
 						flgFullLineOn = !flgFullLineOn;
-						Point cap2KeyPoint = Cursor.Position;
+						Point cap2KeyPoint = PointToClient(Cursor.Position);
 						DrawDragLine(cap2KeyPoint);
 					}
 				}

@@ -127,7 +127,7 @@ namespace TorudakeC
             lblZoomLine1.Size = new System.Drawing.Size(3, 120);
             lblZoomLine1.TabIndex = 33;
             lblZoomLine1.MouseDoubleClick += PnlBackBoad_MouseDoubleClick;
-            lblZoomLine1.MouseDown += PnlBackBoad_MouseDoubleClick;
+            lblZoomLine1.MouseDown += PnlBackBoad_MouseDown;
             // 
             // picZoom
             // 

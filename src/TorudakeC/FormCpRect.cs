@@ -318,7 +318,9 @@ namespace TorudakeC
                     g.Dispose();
 
                     // キャプチャしたイメージをプレビュー用のbmpに割り当てて表示更新
+                    Image oldImage = picZoom.BackgroundImage;
                     picZoom.BackgroundImage = imgRectCopy;
+                    oldImage?.Dispose();
                     picZoom.Refresh();
                 }
             }
@@ -703,6 +705,7 @@ namespace TorudakeC
             pnlBackBoad.Visible = false;
             BackgroundImage = null; // 開放イメージのためにnull
             DisposeChkTimer();
+            tipPointShow?.Dispose();
 
             //グローバルホットキー解禁
             CommonData.flgCanUseHotKey = true;
@@ -821,7 +824,7 @@ namespace TorudakeC
                 else if (flgDoMouseDown) //キャプチャ非対象かつMouseDown中の場合のみ実行時の
                 {
                     flgFullLineOn = !flgFullLineOn;
-                    Point MousePoint = Cursor.Position;
+                    Point MousePoint = PointToClient(Cursor.Position);
                     DrawDragLine(MousePoint);
                 }
             }

@@ -389,8 +389,8 @@ namespace TorudakeC
             if (rbtStProDoCapture.Checked) CommonData.defStartProcess = 4;
             CommonData.defTskbrRightView = rbtTskbrRight.Checked;
             CommonData.defKFStartCenter = rbtPstCenter.Checked;
-            string selectedText = cmbIdleTime.SelectedItem.ToString();
-            CommonData.defMformIdleTime = selection[selectedText];
+            string selectedText = cmbIdleTime.SelectedItem?.ToString();
+            if (selectedText != null) CommonData.defMformIdleTime = selection[selectedText];
             CommonData.defNoDblCheck = ckbNoDblCheck.Checked;
             if (rbtHkProNone.Checked) CommonData.defHkProcess = 9;
             if (rbtHkProMainFrom.Checked) CommonData.defHkProcess = 2;
@@ -770,14 +770,24 @@ namespace TorudakeC
         //【約11】---------------
         private void Cmb_MouseEnter(object sender, EventArgs e)
         {
-            if (sender is ComboBox _cmb) _cmb.Font = new Font(_cmb.Font, FontStyle.Bold);
+            if (sender is ComboBox _cmb)
+            {
+                Font oldFont = _cmb.Font;
+                _cmb.Font = new Font(oldFont, FontStyle.Bold);
+                if (_cmb.Font != oldFont && oldFont != _cmb.Parent.Font) oldFont.Dispose();
+            }
         }
 
         // CmbBox 入力欄の文字色（見にくい）
         //【約11】---------------
         private void Cmb_MouseLeave(object sender, EventArgs e)
         {
-            if (sender is ComboBox _cmb) _cmb.Font = new Font(_cmb.Font, FontStyle.Regular);
+            if (sender is ComboBox _cmb)
+            {
+                Font oldFont = _cmb.Font;
+                _cmb.Font = new Font(oldFont, FontStyle.Regular);
+                if (_cmb.Font != oldFont && oldFont != _cmb.Parent.Font) oldFont.Dispose();
+            }
         }
 
         // CmbBox フォーカスを外す
@@ -793,14 +803,24 @@ namespace TorudakeC
         //【約11】----------------
         private void RdoBtn_MouseEnter(object sender, EventArgs e)
         {
-            if (sender is RadioButton _rdobtn) _rdobtn.Font = new Font(_rdobtn.Font, FontStyle.Bold);
+            if (sender is RadioButton _rdobtn)
+            {
+                Font oldFont = _rdobtn.Font;
+                _rdobtn.Font = new Font(oldFont, FontStyle.Bold);
+                if (_rdobtn.Font != oldFont && oldFont != _rdobtn.Parent.Font) oldFont.Dispose();
+            }
         }
 
         // RadioB 文字色（見にくい）
         //【約7】----------------
         private void RdoBtn_MouseLeave(object sender, EventArgs e)
         {
-            if (sender is RadioButton _rdobtn) _rdobtn.Font = new Font(_rdobtn.Font, FontStyle.Regular);
+            if (sender is RadioButton _rdobtn)
+            {
+                Font oldFont = _rdobtn.Font;
+                _rdobtn.Font = new Font(oldFont, FontStyle.Regular);
+                if (_rdobtn.Font != oldFont && oldFont != _rdobtn.Parent.Font) oldFont.Dispose();
+            }
         }
 
         // RectangleColor 解説表示

@@ -50,10 +50,20 @@ Public Class KeepTests
     End Sub
 
     <Fact>
-    Public Sub CopiedImageOutlivesItsClosedWindow()
+    Public Sub SavesAsJpgAndTheCopiedImageOutlivesItsClosedWindow()
         Using run As New ProgramRun(ProgramRun.KeepSettings())
             run.MainWindow()
             Dim r As Rectangle = ProgramRun.Bounds(FreeCapture("001"))
+            ' ファイルに保存, with the short JPEG extension typed into the save dialog.
+            Dim saved As String = Path.Combine(run.Folder, "shot.jpg")
+            ProgramRun.MenuItem(r.X + 20, r.Y + 20, 34)
+            ProgramRun.WaitWindow("^Save")
+            ProgramRun.Xdo("type", "--delay", "50", saved)
+            ProgramRun.Key("Return")
+            Assert.True(ProgramRun.WaitFor(Function() IO.File.Exists(saved)), "no file " & saved)
+            Using img As Image = Image.FromFile(saved)
+                Assert.Equal(Imaging.ImageFormat.Jpeg, img.RawFormat)
+            End Using
             ProgramRun.MenuItem(r.X + 20, r.Y + 20, 12)      ' 画像をコピー
             ProgramRun.MenuItem(r.X + 20, r.Y + 20, 209)     ' 全て閉じる
             Assert.True(ProgramRun.WaitFor(Function() ProgramRun.Windows("Keep").Length = 0))
