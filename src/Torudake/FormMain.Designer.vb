@@ -104,7 +104,7 @@ Partial Class FormMain
         '
         Me.CntMenuStrip1.AutoSize = False
         Me.CntMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Cnt1_Main, Me.Cnt1_Scnd, Me.Cnt1_All, Me.zToolStripSeparator1, Me.Cnt1_Back})
-        Me.CntMenuStrip1.Name = "ContextMenuStrip1"
+        Me.CntMenuStrip1.Name = "CntMenuStrip1"
         Me.CntMenuStrip1.ShowImageMargin = False
         Me.CntMenuStrip1.Size = New System.Drawing.Size(142, 100)
         '
@@ -338,7 +338,7 @@ Partial Class FormMain
         '
         Me.CntMenuStrip2.AutoSize = False
         Me.CntMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Cnt2_ShowkeepPic, Me.Cnt2_Setup, Me.Cnt2_Version, Me.ToolStripSeparator1, Me.Cnt2_Back})
-        Me.CntMenuStrip2.Name = "ContextMenuStrip1"
+        Me.CntMenuStrip2.Name = "CntMenuStrip2"
         Me.CntMenuStrip2.ShowImageMargin = False
         Me.CntMenuStrip2.Size = New System.Drawing.Size(135, 100)
         '

@@ -546,7 +546,7 @@ Public Class FormMain
             CaptureDesktop()
         End If
     End Sub
-    Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles CntMenuStrip1.Opening
+    Private Sub CntMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles CntMenuStrip1.Opening
         ' The arrow text shows which side each screen lies on; equal lefts count as the main
         ' screen on the left.
         If mainLeft <= scndLeft Then
@@ -647,7 +647,7 @@ Public Class FormMain
         ' キャプチャー完了 必要な表示と必要のない非表示
         Cmb_AftCapSlct.Visible = False
         Lbl_AftSlctText.Visible = False
-        ' y 53 brings the done label into the visible strip. Timer1_Tick moves it back to y 225
+        ' y 53 brings the done label into the visible strip. Timer_Tick moves it back to y 225
         ' after 3000 ms, and during those 3 seconds FormMain_KeyDown accepts the repeat key.
         Lbl_ShowDidCap.Location = New Point(10, 53)
         flgTimeInModeChange = True
@@ -717,7 +717,7 @@ Public Class FormMain
         kpFormTagNo += 1
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
+    Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
         Cmb_AftCapSlct.Visible = True
         Lbl_AftSlctText.Visible = True
         Lbl_ShowDidCap.Location = New Point(10, 225)
@@ -1267,7 +1267,7 @@ Public Class FormMain
     End Sub
 #End Region
 
-    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles Ckb_Timer.CheckedChanged
+    Private Sub CkbTimer_CheckedChanged(sender As Object, e As EventArgs) Handles Ckb_Timer.CheckedChanged
         If Ckb_Timer.Checked Then
             Ckb_Cursor.Enabled = True
             Lbl_KakkoCsr.Enabled = True
@@ -1651,19 +1651,19 @@ Public Class FormMain
         If cbBase.Font IsNot oldFont Then oldFont.Dispose()
     End Sub
 
-    Private Sub CheckBox3_MouseEnter(sender As Object, e As EventArgs) Handles Ckb_Timer.MouseEnter
+    Private Sub CkbTimer_MouseEnter(sender As Object, e As EventArgs) Handles Ckb_Timer.MouseEnter
         Dim oldFont As Font = Ckb_Timer.Font
         Ckb_Timer.Font = New Font(oldFont, FontStyle.Bold)
         If Ckb_Timer.Font IsNot oldFont Then oldFont.Dispose()
     End Sub
 
-    Private Sub CheckBox3_MouseLeave(sender As Object, e As EventArgs) Handles Ckb_Timer.MouseLeave
+    Private Sub CkbTimer_MouseLeave(sender As Object, e As EventArgs) Handles Ckb_Timer.MouseLeave
         Dim oldFont As Font = Ckb_Timer.Font
         Ckb_Timer.Font = New Font(oldFont, FontStyle.Regular)
         If Ckb_Timer.Font IsNot oldFont Then oldFont.Dispose()
     End Sub
 
-    Private Sub CheckBox1_MouseEnter(sender As Object, e As EventArgs) Handles Ckb_Cursor.MouseEnter,
+    Private Sub CkbCursor_MouseEnter(sender As Object, e As EventArgs) Handles Ckb_Cursor.MouseEnter,
                                                                                Lbl_KakkoCsr.MouseEnter
         Dim oldFonts As Font() = {Ckb_Cursor.Font, Lbl_KakkoCsr.Font}
         Ckb_Cursor.Font = New Font(oldFonts(0), FontStyle.Bold)
@@ -1672,7 +1672,7 @@ Public Class FormMain
         If Lbl_KakkoCsr.Font IsNot oldFonts(1) Then oldFonts(1).Dispose()
     End Sub
 
-    Private Sub CheckBox1_MouseLeave(sender As Object, e As EventArgs) Handles Ckb_Cursor.MouseLeave,
+    Private Sub CkbCursor_MouseLeave(sender As Object, e As EventArgs) Handles Ckb_Cursor.MouseLeave,
                                                                                Lbl_KakkoCsr.MouseLeave
         Dim oldFonts As Font() = {Ckb_Cursor.Font, Lbl_KakkoCsr.Font}
         Ckb_Cursor.Font = New Font(oldFonts(0), FontStyle.Regular)

@@ -65,7 +65,7 @@ Partial Class FormOption
         Me.Lbl_SlctdTab4 = New System.Windows.Forms.Label()
         Me.TabPage4 = New System.Windows.Forms.TabPage()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.Button = New System.Windows.Forms.Button()
+        Me.Btn_AboutFKey = New System.Windows.Forms.Button()
         Me.Cmb_RerunCapKey = New System.Windows.Forms.ComboBox()
         Me.zLabel17 = New System.Windows.Forms.Label()
         Me.zLabel7 = New System.Windows.Forms.Label()
@@ -532,7 +532,7 @@ Partial Class FormOption
         '
         Me.TabPage4.BackColor = System.Drawing.Color.White
         Me.TabPage4.Controls.Add(Me.Label1)
-        Me.TabPage4.Controls.Add(Me.Button)
+        Me.TabPage4.Controls.Add(Me.Btn_AboutFKey)
         Me.TabPage4.Controls.Add(Me.Cmb_RerunCapKey)
         Me.TabPage4.Controls.Add(Me.zLabel17)
         Me.TabPage4.Controls.Add(Me.zLabel7)
@@ -561,14 +561,14 @@ Partial Class FormOption
         Me.Label1.TabIndex = 70
         Me.Label1.Text = "（ズームウインドウ上のダブルクリックで表示非表示切り替え可）"
         '
-        'Button
+        'Btn_AboutFKey
         '
-        Me.Button.Location = New System.Drawing.Point(34, 119)
-        Me.Button.Name = "Button"
-        Me.Button.Size = New System.Drawing.Size(257, 23)
-        Me.Button.TabIndex = 69
-        Me.Button.Text = "ファンクションキーの動作説明はこちらをクリック"
-        Me.Button.UseVisualStyleBackColor = True
+        Me.Btn_AboutFKey.Location = New System.Drawing.Point(34, 119)
+        Me.Btn_AboutFKey.Name = "Btn_AboutFKey"
+        Me.Btn_AboutFKey.Size = New System.Drawing.Size(257, 23)
+        Me.Btn_AboutFKey.TabIndex = 69
+        Me.Btn_AboutFKey.Text = "ファンクションキーの動作説明はこちらをクリック"
+        Me.Btn_AboutFKey.UseVisualStyleBackColor = True
         '
         'Cmb_RerunCapKey
         '
@@ -753,7 +753,7 @@ Partial Class FormOption
     Friend WithEvents LblBox_StartUp As Label
     Friend WithEvents zLabel15 As Label
     Friend WithEvents zLabel19 As Label
-    Friend WithEvents Button As System.Windows.Forms.Button
+    Friend WithEvents Btn_AboutFKey As System.Windows.Forms.Button
     Friend WithEvents Label1 As Label
 End Class
 End Namespace

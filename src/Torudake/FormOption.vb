@@ -188,7 +188,7 @@ Public Class FormOption
         End Select
     End Sub
     ''-----------------------------------------------------------------
-    Private Sub Button_Click(sender As Object, e As EventArgs) Handles Button.Click             'ファンクションキーの動作説明を表示
+    Private Sub BtnAboutFKey_Click(sender As Object, e As EventArgs) Handles Btn_AboutFKey.Click             'ファンクションキーの動作説明を表示
         MessageBox.Show("ファンクションキーの動作は次の通りです。" + vbLf + "◆直前同範囲での再キャプチャ（フリーキャプチャ時）" +
                              vbLf + " ・範囲指定を開始する前にファンクションキーを押下することで" + vbLf + "  直前と同じ位置、範囲での取り直しが容易にできます。" +
                              vbLf + "◆枠線を画面の端まで拡張表示（〃）" + vbLf + " ・範囲指定の途中で、" +
