@@ -357,10 +357,10 @@ Public Class FormMain
     Private Sub CaptureSelectWindow()
         '次の一文は「レジストリOSビルドNO20000以上はWin11」の前提ルーチン
         Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion", False)
-        Dim rbt As String = key.GetValue("CurrentBuild").ToString()
+        Dim currentBuild As String = key.GetValue("CurrentBuild").ToString()
         key.Close()
         ' Build numbers above 20000 select the Windows 11 trim amounts in GetRectAry.
-        If Int32.Parse(rbt) > 20000 Then
+        If Int32.Parse(currentBuild) > 20000 Then
             flgWinVer11 = True
         End If
         'キャプチャ前処理ルーティン-------------------------------
@@ -446,10 +446,10 @@ Public Class FormMain
     ' ie23では無いが11ではあるので書き加えた
     'Progman   Program Manager　クラス名・キャプション=windowText.ToString = "Program Manager"
     Private Sub GetRectAry(ByVal hWnd As IntPtr)
-        Dim exFRectArray As RECT
+        Dim exFrameRect As RECT
         ' Extended frame bounds are the visible frame, without the invisible resize border around
         ' it.
-        DwmGetWindowAttribute(hWnd, DWMWINDOWATTRIBUTE.ExtendedFrameBounds, exFRectArray, Marshal.SizeOf(exFRectArray))
+        DwmGetWindowAttribute(hWnd, DWMWINDOWATTRIBUTE.ExtendedFrameBounds, exFrameRect, Marshal.SizeOf(exFrameRect))
         '　最大化（ちょうどピッタリ）でキャプチャするとFormMainのタイトルバーの厚み分もキャプチャされてしまうのでその分補正する
         ' 可視状態（状態が最大化にある時は全てのウィンドウ）
         ' この状態だった   「IsZoomed」が使える状態だったので追加した
@@ -461,55 +461,55 @@ Public Class FormMain
                 Call GetTowScrnSize()
                 ' A window whose left is within 300 px of the main screen's left edge is taken as
                 ' being on the main screen; otherwise it is compared with the second screen.
-                If Math.Abs(exFRectArray.rect_Left - mainLeft) < 300 Then
+                If Math.Abs(exFrameRect.rect_Left - mainLeft) < 300 Then
                     ' 拡大化されているウィンドウの枠サイズ（X,Y量)
                     '　以下の「If文」は全てXとYの量を比較して大きい方を採用する
-                    If (exFRectArray.rect_Right - exFRectArray.rect_Left > mainRight - mainLeft Or
-                        exFRectArray.rect_Bottom - exFRectArray.rect_Top > mainBottom - mainTop) Then
+                    If (exFrameRect.rect_Right - exFrameRect.rect_Left > mainRight - mainLeft Or
+                        exFrameRect.rect_Bottom - exFrameRect.rect_Top > mainBottom - mainTop) Then
                         ' On a 1920x1080 screen, a maximized frame of -8,-8 to 1928,1088 is 1936
                         ' wide, larger than 1920, and the 8 px trim makes it 0,0 to 1920,1080.
                         If flgWinVer11 = True Then
-                            exFRectArray.rect_Left += 1
-                            exFRectArray.rect_Top += 8
-                            exFRectArray.rect_Right -= 1
-                            exFRectArray.rect_Bottom -= 1
+                            exFrameRect.rect_Left += 1
+                            exFrameRect.rect_Top += 8
+                            exFrameRect.rect_Right -= 1
+                            exFrameRect.rect_Bottom -= 1
                         Else
-                            exFRectArray.rect_Left += 8
-                            exFRectArray.rect_Top += 8
-                            exFRectArray.rect_Right -= 8
-                            exFRectArray.rect_Bottom -= 8
+                            exFrameRect.rect_Left += 8
+                            exFrameRect.rect_Top += 8
+                            exFrameRect.rect_Right -= 8
+                            exFrameRect.rect_Bottom -= 8
                         End If
                     End If
                 Else
-                    If (exFRectArray.rect_Right - exFRectArray.rect_Left > scndRight - scndLeft Or
-                        exFRectArray.rect_Bottom - exFRectArray.rect_Top > scndBottom - scndTop) Then
+                    If (exFrameRect.rect_Right - exFrameRect.rect_Left > scndRight - scndLeft Or
+                        exFrameRect.rect_Bottom - exFrameRect.rect_Top > scndBottom - scndTop) Then
                         If flgWinVer11 = True Then
-                            exFRectArray.rect_Left += 1
-                            exFRectArray.rect_Top += 8
-                            exFRectArray.rect_Right -= 1
-                            exFRectArray.rect_Bottom -= 1
+                            exFrameRect.rect_Left += 1
+                            exFrameRect.rect_Top += 8
+                            exFrameRect.rect_Right -= 1
+                            exFrameRect.rect_Bottom -= 1
                         Else
-                            exFRectArray.rect_Left += 8
-                            exFRectArray.rect_Top += 8
-                            exFRectArray.rect_Right -= 8
-                            exFRectArray.rect_Bottom -= 8
+                            exFrameRect.rect_Left += 8
+                            exFrameRect.rect_Top += 8
+                            exFrameRect.rect_Right -= 8
+                            exFrameRect.rect_Bottom -= 8
                         End If
                     End If
                 End If
             Else
                 '　以下の「If文」は全てXとYの量を比較して大きい方を採用する
-                If (exFRectArray.rect_Right - exFRectArray.rect_Left > dispWidth Or
-                    exFRectArray.rect_Bottom - exFRectArray.rect_Top > dispHeigh) Then
+                If (exFrameRect.rect_Right - exFrameRect.rect_Left > dispWidth Or
+                    exFrameRect.rect_Bottom - exFrameRect.rect_Top > dispHeigh) Then
                     If flgWinVer11 = True Then
-                        exFRectArray.rect_Left += 1
-                        exFRectArray.rect_Top += 8
-                        exFRectArray.rect_Right -= 1
-                        exFRectArray.rect_Bottom -= 1
+                        exFrameRect.rect_Left += 1
+                        exFrameRect.rect_Top += 8
+                        exFrameRect.rect_Right -= 1
+                        exFrameRect.rect_Bottom -= 1
                     Else
-                        exFRectArray.rect_Left += 8
-                        exFRectArray.rect_Top += 8
-                        exFRectArray.rect_Right -= 8
-                        exFRectArray.rect_Bottom -= 8
+                        exFrameRect.rect_Left += 8
+                        exFrameRect.rect_Top += 8
+                        exFrameRect.rect_Right -= 8
+                        exFrameRect.rect_Bottom -= 8
                     End If
                 End If
             End If
@@ -519,10 +519,10 @@ Public Class FormMain
         aryWinHwnd(aryWinCount) = hWnd   ' このアレイはどこにも使ってない
         ' Bounds are made relative to the snapshot and clipped to it; left -1900 with dispLeft
         ' -1920 becomes 20.
-        aryWinLeft(aryWinCount) = Math.Max(exFRectArray.rect_Left - dispLeft, 0)
-        aryWinTop(aryWinCount) = Math.Max(exFRectArray.rect_Top - dispTop, 0)
-        aryWinRight(aryWinCount) = Math.Min(exFRectArray.rect_Right - dispLeft, dispWidth)
-        aryWinBottom(aryWinCount) = Math.Min(exFRectArray.rect_Bottom - dispTop, dispHeigh)
+        aryWinLeft(aryWinCount) = Math.Max(exFrameRect.rect_Left - dispLeft, 0)
+        aryWinTop(aryWinCount) = Math.Max(exFrameRect.rect_Top - dispTop, 0)
+        aryWinRight(aryWinCount) = Math.Min(exFrameRect.rect_Right - dispLeft, dispWidth)
+        aryWinBottom(aryWinCount) = Math.Min(exFrameRect.rect_Bottom - dispTop, dispHeigh)
         'サイズがプラスマイナス０のウィンドウは配列に入れない
         If aryWinRight(aryWinCount) - aryWinLeft(aryWinCount) <= 0 Or aryWinBottom(aryWinCount) - aryWinTop(aryWinCount) <= 0 Then
             ' A window with no area left after clipping is taken back out.
@@ -611,8 +611,8 @@ Public Class FormMain
     Private Sub AllDesktopToBmp()
         'ディスプレイ全体をビットマップに
         bmpAllDesktop = New Bitmap(dispWidth, dispHeigh)
-        Dim trafHwnd As IntPtr = GetForegroundWindow()       ' 一番前てきたウィンドウのHWND取得
-        BringWindowToTop(trafHwnd)                           ' HWNDウィンドウを一番前にしてしまう
+        Dim foregroundHwnd As IntPtr = GetForegroundWindow() ' 一番前てきたウィンドウのHWND取得
+        BringWindowToTop(foregroundHwnd)                     ' HWNDウィンドウを一番前にしてしまう
         Dim bmpGrphic As Graphics = Graphics.FromImage(bmpAllDesktop)   ' ビットマップに書き込みオブジェクト
         bmpGrphic.CopyFromScreen(New Point(dispLeft, dispTop), New Point(0, 0), bmpAllDesktop.Size, CopyPixelOperation.SourceCopy)
         'カーソル描画
@@ -1095,49 +1095,49 @@ Public Class FormMain
             '縦横板数と幅高さを計算
             Dim wVBanNmb As Byte,
                 wHBanNmb As Byte,
-                wFormMax As Integer,
+                wFormSideGap As Integer,
                 wFormGap As Integer
-            ' Columns (wVBanNmb) by rows (wHBanNmb) for the window count. wFormMax serves as the
-            ' left margin and wFormGap as the top margin.
+            ' Columns (wVBanNmb) by rows (wHBanNmb) for the window count. wFormSideGap is the left
+            ' and right margin, wFormGap the top and bottom one.
             Select Case wkOpenForms
                 Case Is <= 2
                     wVBanNmb = 2       ' 縦板数
                     wHBanNmb = 1       ' 横板数
-                    wFormMax = kpFormMax
+                    wFormSideGap = 30
                     wFormGap = 200      ' ダイアログの隙間
                 Case Is <= 4
                     wVBanNmb = 2
                     wHBanNmb = 2
-                    wFormMax = kpFormMax
+                    wFormSideGap = 30
                     wFormGap = 50
                 Case Is <= 6
                     wVBanNmb = 3
                     wHBanNmb = 2
-                    wFormMax = 5
+                    wFormSideGap = 5
                     wFormGap = 50
                 Case Is <= 9
                     wVBanNmb = 3
                     wHBanNmb = 3
-                    wFormMax = 5
+                    wFormSideGap = 5
                     wFormGap = 5
                 Case Is <= 12
                     wVBanNmb = 4
                     wHBanNmb = 3
-                    wFormMax = 5
+                    wFormSideGap = 5
                     wFormGap = 5
             End Select
             Dim wWidth As Integer,
                 wHeigh As Integer
             ' A 1920x1040 work area with 5 windows gives 3 by 2 with margins 5 and 50. Width is
             ' (1920-10)/3 = 636.67, stored as 637; height is (1040-100)/2 = 470.
-            wWidth = (IIf(flgvalScrNo = 1, mainWArWidth, scndWArWidth) - (wFormMax * 2)) / wVBanNmb
+            wWidth = (IIf(flgvalScrNo = 1, mainWArWidth, scndWArWidth) - (wFormSideGap * 2)) / wVBanNmb
             wHeigh = (IIf(flgvalScrNo = 1, mainWArHeight, scndWArHeight) - (wFormGap * 2)) / wHBanNmb
             'フォームのx個分のテーブル生成　横座標をGET
             Dim xTable(4) As Integer
-            xTable(1) = wFormMax
-            xTable(2) = wFormMax + (wWidth * 1)
-            xTable(3) = wFormMax + (wWidth * 2)
-            xTable(4) = wFormMax + (wWidth * 3)
+            xTable(1) = wFormSideGap
+            xTable(2) = wFormSideGap + (wWidth * 1)
+            xTable(3) = wFormSideGap + (wWidth * 2)
+            xTable(4) = wFormSideGap + (wWidth * 3)
             'フォームのx個分のテーブル生成　縦座標をGET
             Dim yTable(3) As Integer
             yTable(1) = wFormGap
@@ -1148,7 +1148,7 @@ Public Class FormMain
             ' Index from GetTowScrnWorkArea; 1 picks the main screen, anything else the second.
             stdScrn = Screen.AllScreens(IIf(flgvalScrNo = 1, mainDviNo, scndDviNo))
             Dim stdLeft As Integer, stdTop As Integer
-            Dim flgIsKpData As Byte = 1
+            Dim wFormNmb As Byte = 1
             For Each kpForm As Form In Application.OpenForms
                 If kpForm.Text.IndexOf(kpFormTitleText, StringComparison.OrdinalIgnoreCase) >= 0 Then
                     '最小化していないフォームのみ処理する
@@ -1156,7 +1156,7 @@ Public Class FormMain
                         ' Window n goes to column n - (ceil(n / columns) - 1) * columns and row
                         ' ceil(n / columns). With 3 columns the 4th window lands in column 1, row
                         ' 2: left margin 5, top 50 + 470.
-                        If flgIsKpData = 1 Then
+                        If wFormNmb = 1 Then
                             kpForm.Location = stdScrn.Bounds.Location
                             ' Maximizing once on the chosen screen shows where its work area
                             ' begins; that position plus 8 becomes the grid origin, then the
@@ -1167,13 +1167,13 @@ Public Class FormMain
                             kpForm.WindowState = FormWindowState.Normal
                         End If
                         '';SerialNmb=FormTagNmb-(|FormTagNmb / wVBanNmb| - 1) * wVBanNmb
-                        kpForm.Left = stdLeft + xTable(flgIsKpData - ((Math.Ceiling(flgIsKpData / wVBanNmb)) - 1) * wVBanNmb)
+                        kpForm.Left = stdLeft + xTable(wFormNmb - ((Math.Ceiling(wFormNmb / wVBanNmb)) - 1) * wVBanNmb)
                         '';rowNmb=Math(|FormTagNmb / wVBanNmb|)
-                        kpForm.Top = stdTop + yTable(Math.Ceiling(flgIsKpData / wVBanNmb))
+                        kpForm.Top = stdTop + yTable(Math.Ceiling(wFormNmb / wVBanNmb))
                         kpForm.Width = wWidth
                         kpForm.Height = wHeigh
                         kpForm.Activate()
-                        flgIsKpData += 1
+                        wFormNmb += 1
                     End If
                 End If
             Next
@@ -1205,7 +1205,7 @@ Public Class FormMain
         Dim stdScrn As Screen
         stdScrn = Screen.AllScreens(IIf(flgvalScrNo = 1, mainDviNo, scndDviNo))
         Dim stdLeft As Integer, stdTop As Integer
-        Dim dlyMGap As Byte = 1
+        Dim wFormNmb As Byte = 1
         Dim shftGap As Integer = 28
         ' Each window sits 28 px further right and down. If the stack would not fit, the step
         ' shrinks: with height 1080, defKeepPicY 400 and 30 windows, 30*28+400 = 1240 > 1080, so
@@ -1217,19 +1217,19 @@ Public Class FormMain
             If kpForm.Text.IndexOf(kpFormTitleText, StringComparison.OrdinalIgnoreCase) >= 0 Then
                 '最小化していないフォームのみ処理する
                 If kpForm.WindowState <> FormWindowState.Minimized Then
-                    If dlyMGap = 1 Then
+                    If wFormNmb = 1 Then
                         kpForm.Location = stdScrn.Bounds.Location
                         kpForm.WindowState = FormWindowState.Maximized
                         stdLeft = kpForm.Left + 8
                         stdTop = kpForm.Top + 8
                         kpForm.WindowState = FormWindowState.Normal
                     End If
-                    ' dlyMGap starts at 1, so even the first window is one step from the origin.
-                    kpForm.Left = stdLeft + (shftGap * dlyMGap)
-                    kpForm.Top = stdTop + (shftGap * dlyMGap)
+                    ' wFormNmb starts at 1, so even the first window is one step from the origin.
+                    kpForm.Left = stdLeft + (shftGap * wFormNmb)
+                    kpForm.Top = stdTop + (shftGap * wFormNmb)
                     kpForm.Size = New System.Drawing.Size(defKeepPicX, defKeepPicY)
                     kpForm.Activate()
-                    dlyMGap += 1
+                    wFormNmb += 1
                 End If
             End If
         Next
