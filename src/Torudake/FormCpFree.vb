@@ -270,7 +270,7 @@ Public Class FormCpFree
             Dim lbX As Integer = Math.Min(sx, ex) + (Math.Max(sx, ex) - Math.Min(sx, ex)) / 2 - 50
             Dim lbY As Integer = Math.Min(sy, ey) + (Math.Max(sy, ey) - Math.Min(sy, ey)) / 2 - 10
 
-            Me.Label1.Location = New Point(CInt(lbX), CInt(lbY))
+            Me.Label1.Location = New Point(lbX, lbY)
         End If
 
     End Sub

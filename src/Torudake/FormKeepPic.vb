@@ -160,9 +160,6 @@ Public Class FormKeepPic
     '--------------------------------------------------------------------------------
     Private Sub RightMenu600_Click(sender As Object, e As EventArgs) Handles RightMenu600.Click
 
-        Dim fldrPath As String = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\keepHold"
-        Dim keepHoldNmbr As String = "keepHold" & StrConv(Me.Text.Substring(7, 21), VbStrConv.Wide)
-
         ' Order matters. On removal the file is deleted using the marked title, then the "#" is
         ' stripped. On adding, the file is saved under the unmarked title, then the "#" is
         ' prefixed.

@@ -226,9 +226,8 @@ Public Class FormMain
         Else
             Me.WindowState = FormWindowState.Minimized
         End If
-        Dim clickedBtn As Button = CType(sender, Button)
         ' Both buttons share this handler; the button name picks the capture mode.
-        If clickedBtn.Name = "Btn_CapFree" Then
+        If buttonBase.Name = "Btn_CapFree" Then
             Call CaptureFreePoint()
         Else
             Call CaptureSelectWindow()
@@ -399,9 +398,7 @@ Public Class FormMain
 #Region "CaptureSelectWindow()ルーティン中"
     Private Sub GetWindowData()
         aryWinCount = 0
-        Dim ret As Boolean
-        Dim hWnd As IntPtr
-        ret = EnumWindows(New WNDENUMPROC(AddressOf EnumerateWindow), hWnd)
+        EnumWindows(New WNDENUMPROC(AddressOf EnumerateWindow), IntPtr.Zero)
         valAllWinCount = aryWinCount
     End Sub
     ''' <summary>
@@ -1339,7 +1336,6 @@ Public Class FormMain
         End If
         'keepHoldフォルダのキープHOLD用ファイル
         keepHoldFolder = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "keepHold")
-        Dim strCheckFName As String = "keepHold*.png"
         ' Oldest creation time first, so windows reopen in the order their files were created or
         ' last touched by UpdateKeepHoldFile.
         Dim lstFiles As IO.FileInfo() = GetFilesOrderByDate(keepHoldFolder)
@@ -1380,7 +1376,7 @@ Public Class FormMain
                     Dim frmKeepPic As FormKeepPic = New FormKeepPic
                     ' Reached only when the file's timestamp is not on an open keep window, so one
                     ' file is never opened twice.
-                    With CType(frmKeepPic, FormKeepPic)
+                    With frmKeepPic
                         'キープフォームへ表示
                         .Show()
                         .PictureBox1.ImageLocation = cFname.FullName

@@ -360,7 +360,7 @@ Public Class FormOption
         ' LblBox_EraseTskBer. Searching child controls is needed because the labels sit inside tab
         ' pages.
         Dim temps As Control() = Controls.Find(strLbl, True)
-        CType(temps(0), Label).Visible = True
+        temps(0).Visible = True
     End Sub
     Private Sub Ckb_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) _
         Handles Ckb_Minimize.MouseLeave, Ckb_ShowSize.MouseLeave,
@@ -370,7 +370,7 @@ Public Class FormOption
         Dim temp As String = Selected.Name.Substring(4)                             '"Ckb_" Substring (4)
         Dim strLbl As String = "LblBox_" + temp                                     '"LblBox_Minimize"
         Dim temps As Control() = Controls.Find(strLbl, True)
-        CType(temps(0), Label).Visible = False
+        temps(0).Visible = False
     End Sub
     Private Sub Ckb_GotFocus(ByVal sender As Object, ByVal e As EventArgs) _
         Handles Ckb_Minimize.GotFocus, Ckb_ShowSize.GotFocus,
@@ -380,7 +380,7 @@ Public Class FormOption
         Dim temp As String = Selected.Name.Substring(4)                             '"Ckb_" Substring (4)
         Dim strLbl As String = "LblBox_" + temp                                     '"LblBox_Minimize"
         Dim temps As Control() = Controls.Find(strLbl, True)
-        CType(temps(0), Label).Visible = True
+        temps(0).Visible = True
     End Sub
     Private Sub Ckb_LostFocus(ByVal sender As Object, ByVal e As EventArgs) _
         Handles Ckb_Minimize.LostFocus, Ckb_ShowSize.LostFocus,
@@ -390,7 +390,7 @@ Public Class FormOption
         Dim temp As String = Selected.Name.Substring(4)                             '"Ckb_" Substring (4)
         Dim strLbl As String = "LblBox_" + temp                                     '"LblBox_Minimize"
         Dim temps As Control() = Controls.Find(strLbl, True)
-        CType(temps(0), Label).Visible = False
+        temps(0).Visible = False
     End Sub
 
     '' ''----------------------------------------------------------------------------------------
