@@ -132,7 +132,7 @@ Public Class FormCpFree
         Call FormMain.AfterCapImg(img)  '画像処理
 
         ' Only the clipboard choice releases the bitmap here.
-        If FormMain.Cmb_AftCapSlct.SelectedItem = ("　　クリップボードへコピーする") Then
+        If FormMain.Cmb_AftCapSlct.SelectedItem = FormMain.strCbShowCopy Then
             img.Dispose()     '　リソース解放
         End If
 

@@ -168,10 +168,10 @@ Public Class FormKeepPic
             Me.Text = Text.Replace("#", "")
         Else
             '登録数チェック
-            If FormMain.CheckExistKeepHoldFileCount = 30 Then
-                ' The cap of 30 is checked only when adding, and only an exact count of 30 blocks
-                ' it.
-                MessageBox.Show("継続キープにできるウインドウ数は最大で" & 30 & "個なので、" & vbLf &
+            If FormMain.CheckExistKeepHoldFileCount = FormMain.kpFormMax Then
+                ' The cap of kpFormMax (30) is checked only when adding, and only an exact count of 30
+                ' blocks it.
+                MessageBox.Show("継続キープにできるウインドウ数は最大で" & FormMain.kpFormMax & "個なので、" & vbLf &
                     "このウインドウは継続キープに出来ません。",
                     "Torudake", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Else

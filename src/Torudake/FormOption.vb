@@ -49,9 +49,9 @@ Public Class FormOption
         Txb_TimVal.Text = FormMain.defTimerSecond.ToString                                              'タイマー遅延秒数をセットする
         With Cmb_AftCapSlct                                                                             'キャプチャ後の基本動作を選択する（タイマーでキャプチャ後）
             .DropDownStyle = ComboBoxStyle.DropDownList
-            .Items.Add("　　クリップボードへコピーする")
-            .Items.Add("　　ウインドウでキープする")
-            .Items.Add("　　タスクバーでキープする")
+            .Items.Add(FormMain.strCbShowCopy)
+            .Items.Add(FormMain.strCbShowKeep)
+            .Items.Add(FormMain.strCbShowKeepMin)
             ' Item order is the stored encoding of defAftCapAction (0 to 2). A stored value
             ' outside that range throws here.
             .SelectedIndex = FormMain.defAftCapAction                                                   '
