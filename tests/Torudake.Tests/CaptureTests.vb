@@ -1,8 +1,8 @@
 Imports System.Diagnostics
 
 ''' <summary>
-''' Jobs 2 to 6: each capture started from the main window's button, with the after-capture combo
-''' on ウインドウでキープする. The captured image is read back from keepHold after 継続キープ.
+''' Each capture started from the main window's button, with the after-capture combo on
+''' ウインドウでキープする. The captured image is read back from keepHold after 継続キープ.
 ''' </summary>
 Public Class CaptureTests
     ''' <summary>継続キープ on each keep window, then the sizes of the held images.</summary>

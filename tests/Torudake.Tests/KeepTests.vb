@@ -1,4 +1,4 @@
-''' <summary>Jobs 7 and 8: the keep window's menu, its mouse handling and continue-keep.</summary>
+''' <summary>The keep window's menu, its mouse handling and continue-keep.</summary>
 Public Class KeepTests
     ''' <summary>A free capture of 200x150 kept in a window; the keep window's id.</summary>
     Private Shared Function FreeCapture(number As String) As String

@@ -1,4 +1,4 @@
-''' <summary>Jobs 9 and 10: the option button's menu, the settings and version dialogs.</summary>
+''' <summary>The option button's menu, the settings and version dialogs.</summary>
 Public Class OptionTests
     ''' <summary>Picks the option menu's item that far below the pointer.</summary>
     Private Shared Sub OptionMenu(itemOffset As Integer)

@@ -1,4 +1,4 @@
-''' <summary>Jobs 1, 11 and 12: the start, Setting.dft read at load and written at close.</summary>
+''' <summary>The start, Setting.dft read at load and written at close.</summary>
 Public Class StartTests
     <Fact>
     Public Sub MainWindowReadsSettingsAndWritesThemBackOnClose()
