@@ -27,12 +27,14 @@ Public Class FormCpFree
         If FormFreeZoom.Visible And Not FormMain.flgSizeShowStop Then
             ' The bitmap is half the picture box size, so the zoom form shows it doubled. The
             ' source is offset by a quarter to centre the cursor; e.g. a 200x160 box copies 100x80
-            ' from cursor minus (50,40).
+            ' from cursor minus (50,40). Only the part on the screen is copied, to the same place
+            ' in the bitmap; near an edge the rest stays empty.
             Dim bmp As New Bitmap(CInt(FormFreeZoom.PictureBox1.Width / 2), CInt(FormFreeZoom.PictureBox1.Height / 2), Imaging.PixelFormat.Format32bppArgb)
             Dim g As Graphics = Graphics.FromImage(bmp)
+            Dim srcRect As New Rectangle(New Point(CInt(e.X + FormMain.dispLeft - (FormFreeZoom.PictureBox1.Width / 4)), CInt(e.Y + FormMain.dispTop - (FormFreeZoom.PictureBox1.Height / 4))), bmp.Size)
+            Dim onScreen As Rectangle = Rectangle.Intersect(srcRect, New Rectangle(FormMain.dispLeft, FormMain.dispTop, FormMain.dispWidth, FormMain.dispHeigh))
             '画面をコピーする
-            g.CopyFromScreen(New Point(CInt(e.X + FormMain.dispLeft - (FormFreeZoom.PictureBox1.Width / 4)), CInt(e.Y + FormMain.dispTop - (FormFreeZoom.PictureBox1.Height / 4))),
-                             New Point(0, 0), bmp.Size, CopyPixelOperation.SourceCopy)
+            g.CopyFromScreen(onScreen.Location, New Point(onScreen.X - srcRect.X, onScreen.Y - srcRect.Y), onScreen.Size, CopyPixelOperation.SourceCopy)
             g.Dispose()
             'Imageプロパティにセット
             Dim oldBmp As Image = FormFreeZoom.PictureBox1.Image

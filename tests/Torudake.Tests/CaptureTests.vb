@@ -47,6 +47,24 @@ Public Class CaptureTests
     End Sub
 
     <Fact>
+    Public Sub FreeCaptureWithTheZoomOnTakesAnAreaAtTheScreenEdge()
+        Dim settings As String() = ProgramRun.KeepSettings()
+        settings(1) = "True"
+        Using run As New ProgramRun(settings)
+            run.MainWindow()
+            ProgramRun.ClickControl("^フリー")
+            ' Activated, raised as a window manager raises it, hides the dummy button at (0,0).
+            ProgramRun.ActivateWindow(ProgramRun.WaitWindow("^FormCpFree$"))
+            ' The zoom's source reaches past the screen's top and left edges here.
+            ProgramRun.Xdo("mousemove", "640", "2", "sleep", "0.5", "mousemove", "2", "400", "sleep", "0.5")
+            Assert.False(run.Program.HasExited)
+            ProgramRun.Drag(0, 0, 119, 79)
+            ProgramRun.WaitWindow("^Keep001")
+            Assert.Equal({New Size(120, 80)}, HeldSizes(run))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CopyCaptureSurvivesTheRepeatKeyAndCapturesAgain()
         Using run As New ProgramRun(ProgramRun.DefaultSettings)
             Dim main As String = run.MainWindow()
